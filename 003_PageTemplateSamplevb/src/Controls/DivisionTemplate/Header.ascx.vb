@@ -1,0 +1,33 @@
+Imports System.Web.UI
+Imports System.Web.UI.WebControls
+
+Namespace Controls.DivisionTemplate
+
+''' <summary>
+''' Header part of the division template. Its Page_Load is empty, so this class changes nothing in
+''' the control at run time.
+''' </summary>
+Public Class Header
+    Inherits System.Web.UI.UserControl
+
+#Region " Web Form Designer Generated Code "
+
+    'This call is required by the Web Form Designer.
+    <System.Diagnostics.DebuggerStepThrough()> Private Sub InitializeComponent()
+
+    End Sub
+
+    Private Sub Page_Init(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Init
+        'CODEGEN: This method call is required by the Web Form Designer
+        'Do not modify it using the code editor.
+        InitializeComponent()
+    End Sub
+
+#End Region
+
+    Private Sub Page_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+
+    End Sub
+
+End Class
+End Namespace
