@@ -1,0 +1,2 @@
+<%@ Control Language="vb" AutoEventWireup="false" Codebehind="ContentContainerPost.ascx.vb" Inherits="PageTemplateSample_vb.Controls.MainTemplate.ContentContainerPost" %>
+</div>
