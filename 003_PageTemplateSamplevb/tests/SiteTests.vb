@@ -33,13 +33,20 @@ Public Class SiteTests
         Next
     End Sub
 
+    ''' <summary>
+    ''' Checks that the division template's controls stand around the page's content, in order.
+    ''' </summary>
+    Private Shared Sub AssertDivisionTemplateAround(ByVal html As String, ByVal content As String)
+        AssertInOrder(html, "<h1>Division</h1>", "<div id=""parentNavigation"">", "GeneralNavigation_lnkAboutUs", "</div>", _
+            "<div id=""divisionContent"">", "lblDivNavTitle", "lnkProduct3", content, _
+            "lblProductReviews", "<div id=""footer"">Division</div>", "</body>")
+    End Sub
+
     <Fact()> _
     Public Sub DefaultPage_HasTheDivisionTemplateAroundItsLabelAndPipesInTheNavigation()
         Dim html As String = GetDocument("/Default.aspx")
 
-        AssertInOrder(html, "<h1>Division</h1>", "<div id=""parentNavigation"">", "GeneralNavigation_lnkAboutUs", "</div>", _
-            "<div id=""divisionContent"">", "lblDivNavTitle", "lnkProduct3", "<span id=""lblContentTitle"">", _
-            "lblProductReviews", "<div id=""footer"">Division</div>", "</body>")
+        AssertDivisionTemplateAround(html, "<span id=""lblContentTitle"">")
         Assert.Matches(PipedNavigation, html)
     End Sub
 
@@ -56,9 +63,7 @@ Public Class SiteTests
     Public Sub DivisionPage_GetsTheDivisionTemplateThroughItsExpression()
         Dim html As String = GetDocument("/Templates/Division.aspx")
 
-        AssertInOrder(html, "<h1>Division</h1>", "<div id=""parentNavigation"">", "GeneralNavigation_lnkAboutUs", "</div>", _
-            "<div id=""divisionContent"">", "lblDivNavTitle", "<p>A page in the division template", _
-            "lblProductReviews", "<div id=""footer"">Division</div>", "</body>")
+        AssertDivisionTemplateAround(html, "<p>A page in the division template")
         Assert.Matches(LineBreakNavigation, html)
     End Sub
 
