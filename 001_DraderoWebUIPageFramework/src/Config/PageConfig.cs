@@ -130,8 +130,7 @@ namespace Dradero.Web.UI.PageFramework.Config
 
 			foreach (PageTemplate t in PageTemplates)
 			{
-				// A template with no Name attribute throws NullReferenceException here, as does a
-				// Page without TemplateName.
+				// A template with no Name attribute throws NullReferenceException here.
 				if (t.Name.Trim().ToUpper().Equals(templateName.Trim().ToUpper()))
 				{
 					template = t;
@@ -179,11 +178,15 @@ namespace Dradero.Web.UI.PageFramework.Config
 			writer.Formatting = Formatting.Indented;
 
 			//serialize
-			serializer.Serialize(writer,this);
-			writer.Flush();
-			// Close is skipped if Serialize throws, leaving the file handle open until
-			// finalization.
-			writer.Close();
+			try
+			{
+				serializer.Serialize(writer,this);
+				writer.Flush();
+			}
+			finally
+			{
+				writer.Close();
+			}
 		}
 
 
@@ -224,10 +227,16 @@ namespace Dradero.Web.UI.PageFramework.Config
 			XmlSerializer serializer = new XmlSerializer(typeof(PageConfig));
 
 			//call deserialize and cast returned object
-			PageConfig config = (PageConfig)serializer.Deserialize(reader);
-
-			//close reader
-			reader.Close();
+			PageConfig config;
+			try
+			{
+				config = (PageConfig)serializer.Deserialize(reader);
+			}
+			finally
+			{
+				//close reader
+				reader.Close();
+			}
 
 			//return config class
 			return config;
