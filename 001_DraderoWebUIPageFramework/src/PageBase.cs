@@ -26,24 +26,24 @@ namespace Dradero.Web.UI.PageFramework
 			//get system configuration instance
 			if (File.Exists(configFilePath))
 			{
+				PageConfig config = (PageConfig)Cache[PageConfig.PageConfigCacheKey];
+
 				//create cache depedency on config file if it does not exist in cache
-				if (Cache[PageConfig.PageConfigCacheKey] == null)
+				if (config == null)
 				{
 					// The dependency evicts the cached config when Page.config changes, so the
 					// next request reloads it.
 					CacheDependency dependency = new CacheDependency(configFilePath);
-					Cache.Insert(PageConfig.PageConfigCacheKey, PageConfig.Load(configFilePath), dependency);
+					config = PageConfig.Load(configFilePath);
+					Cache.Insert(PageConfig.PageConfigCacheKey, config, dependency);
 				}
-
-				// Read again rather than kept from Insert; a concurrent eviction between these
-				// lines would leave config null.
-				PageConfig config = (PageConfig)Cache[PageConfig.PageConfigCacheKey];
 				
 				//find Page instance
 				Config.Page page = config.FindPage(Request);
-				// A listed page with an unknown TemplateName yields null and reaches the exception
-				// below, rather than falling back to the default.
-				PageTemplate template = (page == null ? config.FindDefaultTemplate() : config.FindTemplate(page.TemplateName));
+				// A listed page without TemplateName gets the default template. One with an unknown
+				// TemplateName yields null and reaches the exception below, rather than falling back
+				// to the default.
+				PageTemplate template = (page == null || page.TemplateName == null ? config.FindDefaultTemplate() : config.FindTemplate(page.TemplateName));
 
 				if (template != null)
 				{
