@@ -22,8 +22,8 @@ serve() {
 	exit 1
 }
 
-serve 002_PageTemplateSample/src 8002
-serve 003_PageTemplateSamplevb/src 8003
+serve PageTemplateSample/src 8002
+serve PageTemplateSamplevb/src 8003
 export PAGETEMPLATESAMPLE_URL=http://127.0.0.1:8002
 export PAGETEMPLATESAMPLEVB_URL=http://127.0.0.1:8003
 dotnet test --no-build
