@@ -14,8 +14,8 @@ Public Class ContentContainerPre
 
     ''' <summary>
     ''' Each field is bound to the markup control with the same ID. There are three product links
-    ''' and two line-break literals. Unlike the literals in the general navigation, nothing in the
-    ''' shown code sets their text.
+    ''' and two line-break literals. Unlike the literals in the general navigation, no code sets
+    ''' their text.
     ''' </summary>
     Protected WithEvents lblDivNavTitle As System.Web.UI.WebControls.Label
     Protected WithEvents lnkProduct1 As System.Web.UI.WebControls.HyperLink
